@@ -49,10 +49,9 @@ Module StandIn
 				Case "Get_Province_Info"
 					result = New DataView(Centers).ToTable("Table", True, "ce_province")
 				Case "Get_City_Info_ByProvince"
-					result = Matching("ce_province", province).ToTable("Table", True, "ce_city")
+					result = Matching("ce_province = " & Quoted(province)).ToTable("Table", True, "ce_city")
 				Case "Get_Center_Info_ByProvinceCity"
-					Dim view As DataView = Matching("ce_province", province)
-					result = Matching("ce_city", city, view.ToTable()).ToTable("Table")
+					result = Matching("ce_province = " & Quoted(province) & " AND ce_city = " & Quoted(city)).ToTable("Table")
 				Case "Insert_Cust_Register_detail"
 					result = Register(operation.SelectNodes("t:dir_para/t:DictionaryEntry", names))
 				Case Else
@@ -83,10 +82,12 @@ Module StandIn
 		End Try
 	End Sub
 
-	Function Matching(column As String, value As String, Optional table As DataTable = Nothing) As DataView
-		Dim view As New DataView(If(table, Centers))
-		view.RowFilter = column & " = '" & (value & "").Replace("'", "''") & "'"
-		Return view
+	Function Matching(filter As String) As DataView
+		Return New DataView(Centers, filter, "", DataViewRowState.CurrentRows)
+	End Function
+
+	Function Quoted(value As String) As String
+		Return "'" & (value & "").Replace("'", "''") & "'"
 	End Function
 
 	Function Register(entries As XmlNodeList) As Boolean
